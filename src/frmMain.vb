@@ -369,7 +369,7 @@ Public Class frmMain
             ' Same "code-name" split as the doctor filter, using the items built in
             ' Set_Yoyaku_Detail.
             strArr = cmbNaiyo.Text.Split("-")
-            strIHanKoumoku = strIHanKoumoku & " AND ykkkbn='" & strArr(0).Replace("'", "''") & "'"
+            strIHanKoumoku = strIHanKoumoku & " AND yykkbn='" & strArr(0).Replace("'", "''") & "'"
         End If
 
         Try
