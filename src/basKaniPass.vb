@@ -60,7 +60,8 @@ Module basKaniPass
     Public Function Get_FreeDay_Zan(ByVal strStartDay As String, ByVal dtToday As Date) As Integer
         Dim dtStart As Date
 
-        If Not Date.TryParseExact(strStartDay, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dtStart) Then
+        ' 読めない日付、今日より後の日付は期間終了とする
+        If Not Date.TryParseExact(strStartDay, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dtStart) OrElse dtStart > dtToday.Date Then
             Return 0
         End If
         Return intFreeDay - (dtToday.Date - dtStart).Days

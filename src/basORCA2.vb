@@ -126,8 +126,6 @@ Module basORCA2
             NpgsqlCmd.CommandText = strSQL
             If intMode = 1 Then
                 NpgsqlDataRdr = NpgsqlCmd.ExecuteReader()
-            Else
-                NpgsqlCmd.ExecuteNonQuery()
             End If
         Catch ex As Exception
             NpgsqlDataRdr = Nothing

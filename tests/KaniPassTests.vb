@@ -35,6 +35,7 @@ Public Class KaniPassTests
 
             Assert.Equal(1, Get_FreeDay_Zan("20261201", #12/7/2026#))
             Assert.Equal(0, Get_FreeDay_Zan("20261201", #12/8/2026#))
+            Assert.Equal(0, Get_FreeDay_Zan("20261209", #12/8/2026#))
 
             WritePrivateProfileString("KaniPass", "StartDay", Date.Today.AddDays(-8).ToString("yyyyMMdd"), Get_INIFile())
             Assert.StartsWith("試用期間は終了しました。", Show_KaniPass())
