@@ -26,14 +26,10 @@ Module basKaniPass
     ' 返り値    : 0-成功、-1-失敗
     '
     Public Function Get_KaniPass_INI() As Integer
-        Dim sb As New StringBuilder()
         Dim strFName As String = Get_INIFile()
 
-        sb.Capacity = 256
-        GetPrivateProfileString("KaniPass", "StartDay", "", sb, sb.Capacity, strFName)
-        strKaniStartDay = sb.ToString()
-        GetPrivateProfileString("KaniPass", "Code", "", sb, sb.Capacity, strFName)
-        strKaniCode = sb.ToString()
+        strKaniStartDay = Get_INI_Value("KaniPass", "StartDay", "")
+        strKaniCode = Get_INI_Value("KaniPass", "Code", "")
 
         If strKaniStartDay.Length = 0 Then
             strKaniStartDay = Date.Today.ToString("yyyyMMdd")
@@ -74,11 +70,7 @@ Module basKaniPass
     ' 返り値    : True-登録済み
     '
     Public Function Check_KaniPass_Touroku() As Boolean
-        Dim sb As New StringBuilder()
-
-        sb.Capacity = 256
-        GetPrivateProfileString("KaniPass", "Password", "", sb, sb.Capacity, Get_INIFile())
-        Return Check_KaniPass(sb.ToString(), strKaniCode)
+        Return Check_KaniPass(Get_INI_Value("KaniPass", "Password", ""), strKaniCode)
     End Function
 
     '

@@ -81,17 +81,7 @@ Module basNetKyoutuu
     ' 返り値    : 指定されたファイル名、キャンセル時は ""
     '
     Public Function Save_FileName(ByVal strDefaultName As String, ByVal strInitDir As String, ByVal strFilter As String, ByVal strTitle As String) As String
-        Using dlg As New SaveFileDialog
-            dlg.FileName = strDefaultName
-            dlg.InitialDirectory = strInitDir
-            dlg.Filter = strFilter
-            dlg.Title = strTitle
-            dlg.OverwritePrompt = False
-            If dlg.ShowDialog() = DialogResult.OK Then
-                Return dlg.FileName
-            End If
-        End Using
-        Return ""
+        Return Show_FileDialog(New SaveFileDialog With {.OverwritePrompt = False}, strDefaultName, strInitDir, strFilter, strTitle)
     End Function
 
     '
@@ -101,7 +91,12 @@ Module basNetKyoutuu
     ' 返り値    : 指定されたファイル名、キャンセル時は ""
     '
     Public Function Get_FileName(ByVal strDefaultName As String, ByVal strInitDir As String, ByVal strFilter As String, ByVal strTitle As String) As String
-        Using dlg As New OpenFileDialog
+        Return Show_FileDialog(New OpenFileDialog, strDefaultName, strInitDir, strFilter, strTitle)
+    End Function
+
+    ' ファイルダイアログを表示して、選ばれたファイル名を返す
+    Private Function Show_FileDialog(ByVal dlg As FileDialog, ByVal strDefaultName As String, ByVal strInitDir As String, ByVal strFilter As String, ByVal strTitle As String) As String
+        Using dlg
             dlg.FileName = strDefaultName
             dlg.InitialDirectory = strInitDir
             dlg.Filter = strFilter
@@ -141,6 +136,20 @@ Module basNetKyoutuu
         lpReturnedString.Length = 0
         lpReturnedString.Append(strValue)
         Return strValue.Length
+    End Function
+
+    '
+    ' =============================================================================
+    ' 機能      : INIファイルの値を取得する(Get_INIFile の INIファイル)
+    '
+    ' 返り値    : 値、なければ既定値
+    '
+    Public Function Get_INI_Value(ByVal strSection As String, ByVal strKey As String, ByVal strDefault As String) As String
+        Dim sb As New StringBuilder()
+
+        sb.Capacity = 256
+        GetPrivateProfileString(strSection, strKey, strDefault, sb, sb.Capacity, Get_INIFile())
+        Return sb.ToString()
     End Function
 
     '

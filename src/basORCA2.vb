@@ -1,5 +1,3 @@
-Imports System.Text
-
 Module basORCA2
     '
     ' =============================================================================
@@ -53,20 +51,11 @@ Module basORCA2
     ' 返り値    : 0
     '
     Public Function Get_Sys_ORCA2() As Integer
-        Dim sb As New StringBuilder()
-        Dim strFName As String = Get_INIFile()
-
-        sb.Capacity = 256
-        GetPrivateProfileString("ORCA", "IPAddress", "", sb, sb.Capacity, strFName)
-        strORCAIPAddress = sb.ToString()
-        GetPrivateProfileString("ORCA", "Port", "5432", sb, sb.Capacity, strFName)
-        strORCAPort = sb.ToString()
-        GetPrivateProfileString("ORCA", "DBName", "orca", sb, sb.Capacity, strFName)
-        strORCADBName = sb.ToString()
-        GetPrivateProfileString("ORCA", "User", "orca", sb, sb.Capacity, strFName)
-        strORCAUser = sb.ToString()
-        GetPrivateProfileString("ORCA", "Password", "", sb, sb.Capacity, strFName)
-        strORCAPassword = sb.ToString()
+        strORCAIPAddress = Get_INI_Value("ORCA", "IPAddress", "")
+        strORCAPort = Get_INI_Value("ORCA", "Port", "5432")
+        strORCADBName = Get_INI_Value("ORCA", "DBName", "orca")
+        strORCAUser = Get_INI_Value("ORCA", "User", "orca")
+        strORCAPassword = Get_INI_Value("ORCA", "Password", "")
 
         Return 0
     End Function

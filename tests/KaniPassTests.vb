@@ -31,7 +31,7 @@ Public Class KaniPassTests
         Try
             Assert.Equal("試用期間の残りは 7 日です。", Show_KaniPass())
             Assert.Equal(0, intUserComplet)
-            Assert.Equal(Date.Today.ToString("yyyyMMdd"), Read_INI("KaniPass", "StartDay"))
+            Assert.Equal(Date.Today.ToString("yyyyMMdd"), Get_INI_Value("KaniPass", "StartDay", ""))
 
             Assert.Equal(1, Get_FreeDay_Zan("20261201", #12/7/2026#))
             Assert.Equal(0, Get_FreeDay_Zan("20261201", #12/8/2026#))
@@ -55,7 +55,7 @@ Public Class KaniPassTests
         Try
             Assert.EndsWith("/登録エラー", Show_KaniPass("0123456789ABCDEF"))
             Assert.Equal(0, intUserComplet)
-            Assert.Equal("", Read_INI("KaniPass", "Password"))
+            Assert.Equal("", Get_INI_Value("KaniPass", "Password", ""))
             Assert.False(Check_KaniPass("", strKaniCode))
 
             ' 手で書いたパスワードも照合され、誤りなら登録済みにならない

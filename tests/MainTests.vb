@@ -20,7 +20,7 @@ Public Class MainTests
                               End Sub)
         Try
             Assert.Equal({"かんたんパスワード", "初回起動", "ORCA接続設定"}, lstText.ToArray())
-            Assert.Equal("127.0.0.1", Read_INI("ORCA", "IPAddress"))
+            Assert.Equal("127.0.0.1", Get_INI_Value("ORCA", "IPAddress", ""))
             Assert.Equal({"01-内科", "02-外科", "09-小児科"}, frm.cmbKa.Items.Cast(Of String).ToArray())
             Assert.Equal("10001-山田 一郎", frm.cmbDoctor.Items(0))
             Assert.Equal("02-再診", frm.cmbNaiyo.Items(1))

@@ -17,12 +17,12 @@ Public Class MapTests
             frmMap = New frmOptionMap
             frmMap.Show()
             Assert.Equal({"未指定"}, Run_Dialogs(Sub() frmMap.cmdSave.PerformClick()).ToArray())
-            Assert.Equal("", Read_INI("MAP", "EXEName"))
+            Assert.Equal("", Get_INI_Value("MAP", "EXEName", ""))
 
             frmMap.txtFileName.Text = strBrowser
             frmMap.optMAPYahoo.Checked = True
             frmMap.cmdSave.PerformClick()
-            Assert.Equal("2", Read_INI("MAP", "Type"))
+            Assert.Equal("2", Get_INI_Value("MAP", "Type", ""))
 
             ' 再起動後の値
             intMapType = 1

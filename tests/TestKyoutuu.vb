@@ -1,6 +1,4 @@
 ' テストの共通処理: INIの準備、モーダル画面の自動応答、スタンドインDBへの接続でのメイン画面の起動
-Imports System.Text
-
 Module TestKyoutuu
     Public Const TEST_DAY As String = "2026/12/01"
 
@@ -8,12 +6,6 @@ Module TestKyoutuu
     Public Sub Reset_INI()
         If File.Exists(Get_INIFile()) Then File.Delete(Get_INIFile())
     End Sub
-
-    Public Function Read_INI(ByVal strSection As String, ByVal strKey As String) As String
-        Dim sb As New StringBuilder(256)
-        GetPrivateProfileString(strSection, strKey, "", sb, sb.Capacity, Get_INIFile())
-        Return sb.ToString()
-    End Function
 
     ' スタンドインのORCA(127.0.0.1)への接続設定をINIに書く
     Public Sub Write_ORCA_INI(ByVal strPort As String)
