@@ -171,13 +171,13 @@ Module basNetKyoutuu
                 lstLines.AddRange(File.ReadAllLines(lpFileName, Encoding.GetEncoding(932)))
             End If
 
-            intSection = Find_INI_Section(lstLines.ToArray(), lpAppName)
+            intSection = Find_INI_Section(lstLines, lpAppName)
             If intSection < 0 Then
                 ' セクションを末尾に追加
                 lstLines.Add("[" & lpAppName & "]")
                 lstLines.Add(strLine)
             Else
-                intKey = Find_INI_Key(lstLines.ToArray(), intSection, lpKeyName)
+                intKey = Find_INI_Key(lstLines, intSection, lpKeyName)
                 If intKey >= 0 Then
                     lstLines(intKey) = strLine
                 Else
@@ -193,7 +193,7 @@ Module basNetKyoutuu
                 End If
             End If
 
-            File.WriteAllLines(lpFileName, lstLines.ToArray(), Encoding.GetEncoding(932))
+            File.WriteAllLines(lpFileName, lstLines, Encoding.GetEncoding(932))
         Catch ex As Exception
             Return 0
         End Try
@@ -202,10 +202,10 @@ Module basNetKyoutuu
     End Function
 
     ' セクション行の位置(なければ -1)
-    Private Function Find_INI_Section(ByVal strLines() As String, ByVal strSection As String) As Integer
+    Private Function Find_INI_Section(ByVal strLines As IList(Of String), ByVal strSection As String) As Integer
         Dim i As Integer
 
-        For i = 0 To strLines.Length - 1
+        For i = 0 To strLines.Count - 1
             If String.Compare(strLines(i).Trim(), "[" & strSection & "]", True) = 0 Then
                 Return i
             End If
@@ -214,14 +214,14 @@ Module basNetKyoutuu
     End Function
 
     ' セクション内のキー行の位置(なければ -1)
-    Private Function Find_INI_Key(ByVal strLines() As String, ByVal intSection As Integer, ByVal strKey As String) As Integer
+    Private Function Find_INI_Key(ByVal strLines As IList(Of String), ByVal intSection As Integer, ByVal strKey As String) As Integer
         Dim i As Integer
         Dim intPos As Integer
 
         If intSection < 0 Then
             Return -1
         End If
-        For i = intSection + 1 To strLines.Length - 1
+        For i = intSection + 1 To strLines.Count - 1
             If strLines(i).Trim().StartsWith("[") Then
                 Exit For
             End If

@@ -136,10 +136,6 @@ Module basORCA2
         Dim lstCode As New List(Of String)
         Dim lstName As New List(Of String)
 
-        If NpgsqlDataRdr IsNot Nothing AndAlso Not NpgsqlDataRdr.IsClosed Then
-            NpgsqlDataRdr.Close()
-        End If
-
         Using cmd As New Npgsql.NpgsqlCommand("SELECT kbncd, kanritbl FROM tbl_syskanri WHERE kanricd = @kanricd ORDER BY kbncd", NpgsqlConn)
             cmd.Parameters.AddWithValue("kanricd", strKanriCd)
             Using rdr As Npgsql.NpgsqlDataReader = cmd.ExecuteReader()
