@@ -27,6 +27,7 @@ Module basAutoUpdate
             If blnChk = True Then
                 If MessageBox.Show("最新版 " + strUpdate_Version + "に更新しますか？", "更新確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     intRtn = Download_Update_File()
+                    intRet = intRtn
                     If intRtn = 0 Then
                         Application.Restart()
                     End If
@@ -37,6 +38,8 @@ Module basAutoUpdate
             End If
 
         Catch ex As Exception
+            ' 更新情報のページが読めない時は、最新版とせずにエラーを表示する
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             intRet = 1
         End Try
 
@@ -65,11 +68,11 @@ Module basAutoUpdate
 
             intP01 = StrText.IndexOf("Ver-", 0)
 
-            If Not intP01 = 0 Then
+            If Not intP01 = -1 Then
                 intQ01 = StrText.IndexOf(" は", intP01)
                 str_Version_All = StrText.Substring(intP01, (intQ01 - intP01))
             End If
-            If Not str_Version_All = str_Version Then
+            If str_Version_All.Length > 0 AndAlso Not str_Version_All = str_Version Then
                 intRtn = True
                 strUpdate_Version = str_Version_All
             Else
@@ -77,7 +80,8 @@ Module basAutoUpdate
             End If
 
         Catch ex As Exception
-            intRtn = False
+            ' 読込みエラーは呼出し元(Auto_Update)で表示する
+            Throw
         End Try
         Return intRtn
     End Function
