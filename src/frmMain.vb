@@ -250,7 +250,7 @@ Public Class frmMain
         Catch ex As Exception
             ' A connect failure is recognised by its message text and clears NpgsqlConnOpen. Other
             ' errors are only shown, and loading stops where it failed.
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 NpgsqlConnOpen = False
 
@@ -341,10 +341,11 @@ Public Class frmMain
         ' 検索条件
         ' 時間検索条件の設定
         If txtTime1.Text.Length > 0 Then
-            ' Times are compared as HHMM integers, so "11:00" becomes 1100 and "9:30" becomes 930.
+            ' Times are read as times and compared as HHMM integers, so "11:00" becomes 1100 and
+            ' "9:30" or "9:30:00" becomes 930.
             ' The end time is used unguarded because cmdSearch only reaches this point when both
             ' boxes are filled and parse as times.
-            strORCAYoyakuTime = " AND yyktime>=" & Integer.Parse(txtTime1.Text.Replace(":", "")) & " AND yyktime<=" & Integer.Parse(txtTime2.Text.Replace(":", ""))
+            strORCAYoyakuTime = " AND yyktime>=" & Integer.Parse(CDate(txtYDay.Value & " " & txtTime1.Text).ToString("HHmm")) & " AND yyktime<=" & Integer.Parse(CDate(txtYDay.Value & " " & txtTime2.Text).ToString("HHmm"))
         End If
 
 
