@@ -121,6 +121,9 @@ Public Module basDataGridView
             End If
 
         Catch ex As Exception
+            If Not (sr Is Nothing) Then
+                sr.Close()
+            End If
             SetColInfo = -1
         End Try
 

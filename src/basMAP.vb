@@ -38,7 +38,8 @@ Module basMAP
         Dim strAdd As String
         '
         If intMapType = 1 Then
-            strRtn = strGooglMap_Par & strWAdd             ' Google Map
+            strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
+            strRtn = strGooglMap_Par & strAdd             ' Google Map
         ElseIf intMapType = 2 Then    ' Yahoo Map
             strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
             strRtn = strYahooMap_Par & strAdd & "&ac=&gc="
