@@ -73,7 +73,6 @@ Public Class frmMain
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         Dim result As Integer
-        Dim intMax As Integer = 0
         Dim MyPrinter As System.Drawing.Printing.PrintDocument
         Dim kenCrit(6) As String
         Dim strYDay As String = ""
@@ -314,25 +313,21 @@ Public Class frmMain
     Private Function Set_Data() As Integer
         Dim result As Integer = 0
         Dim intCount As Integer
-        Dim i As Integer = 0
-        Dim intCount1 As Integer = 0
-        Dim intCount2 As Integer = 0
+        Dim intRow As Integer = 0
 
         Dim strSQL As String = ""
         Dim strORCAYoyakuDay As String = ""
         Dim strORCAYoyakuTime As String = ""
-        Dim strHeader As String = ""
+        Dim strValue As String = ""
         Dim strKaKoumoku As String = ""
-        Dim strIHanKoumoku As String = ""
-        Dim intLen As Integer
+        Dim strDoctorNaiyoKoumoku As String = ""
 
         Dim strArr() As String
-        Dim strMemo As String
+        Dim strPrevKey As String
 
-        strMemo = ""
-        strHeader = ""
-        strIHanKoumoku = ""
-        intLen = 0
+        strPrevKey = ""
+        strValue = ""
+        strDoctorNaiyoKoumoku = ""
 
         ' 予約の日の設定
         strORCAYoyakuDay = txtYDay.Value.ToString("yyyyMMdd")
@@ -362,7 +357,7 @@ Public Class frmMain
             ' Items are built in Set_Doctor as "code-name", and only the text before the first
             ' hyphen is used, so a code containing a hyphen would be cut short.
             strArr = cmbDoctor.Text.Split("-")
-            strIHanKoumoku = strIHanKoumoku & " AND tbl_yyk.drcd='" & strArr(0).Replace("'", "''") & "'"
+            strDoctorNaiyoKoumoku = strDoctorNaiyoKoumoku & " AND tbl_yyk.drcd='" & strArr(0).Replace("'", "''") & "'"
         End If
 
         ' 予約内容の検索条件の設定
@@ -370,7 +365,7 @@ Public Class frmMain
             ' Same "code-name" split as the doctor filter, using the items built in
             ' Set_Yoyaku_Detail.
             strArr = cmbNaiyo.Text.Split("-")
-            strIHanKoumoku = strIHanKoumoku & " AND yykkbn='" & strArr(0).Replace("'", "''") & "'"
+            strDoctorNaiyoKoumoku = strDoctorNaiyoKoumoku & " AND yykkbn='" & strArr(0).Replace("'", "''") & "'"
         End If
 
         Try
@@ -381,7 +376,7 @@ Public Class frmMain
             "INNER JOIN tbl_yyk ON tbl_ptinf.ptid = tbl_yyk.ptid) LEFT JOIN tbl_yykcom " & _
             "ON (tbl_yyk.yykid = tbl_yykcom.yykid) AND (tbl_yyk.keyyyktime = tbl_yykcom.keyyyktime) AND (tbl_yyk.yykymd = tbl_yykcom.yykymd) " & _
             "AND (tbl_yyk.drcd = tbl_yykcom.drcd) AND (tbl_yyk.srynaiyo = tbl_yykcom.srynaiyo) AND (tbl_yyk.hospnum = tbl_yykcom.hospnum) " & _
-            "where tbl_yyk.yykymd='" & strORCAYoyakuDay & "'" & strORCAYoyakuTime & strKaKoumoku & strIHanKoumoku & " ORDER BY tbl_yyk.yyktime,tbl_yyk.sryka,tbl_yyk.drcd,tbl_yykcom.rennum"
+            "where tbl_yyk.yykymd='" & strORCAYoyakuDay & "'" & strORCAYoyakuTime & strKaKoumoku & strDoctorNaiyoKoumoku & " ORDER BY tbl_yyk.yyktime,tbl_yyk.sryka,tbl_yyk.drcd,tbl_yykcom.rennum"
 
             Cursor.Current = Cursors.WaitCursor
 
@@ -404,9 +399,8 @@ Public Class frmMain
             ' The reader is shared, module-level state filled by Execute_QueryNpgSQL. With no
             ' rows, the grid simply stays empty.
             If NpgsqlDataRdr IsNot Nothing AndAlso NpgsqlDataRdr.HasRows = True Then
-                strMemo = ""
-                intCount1 = -1
-                intCount2 = 0
+                strPrevKey = ""
+                intRow = -1
                 With dgvData
                     ' The grid is hidden while filling so it is not redrawn for every added row.
                     ' DoEvents below keeps the window responsive during long reads.
@@ -419,63 +413,60 @@ Public Class frmMain
                         ' appended to the memo cell. Only consecutive rows are compared, so this
                         ' relies on the ORDER BY keeping an appointment's comment rows adjacent
                         ' and ordered by rennum.
-                        If strMemo = NpgsqlDataRdr("ptnum").ToString.Trim & NpgsqlDataRdr("yykymd").ToString.Trim & NpgsqlDataRdr("yyktime").ToString & NpgsqlDataRdr("sryka").ToString & NpgsqlDataRdr("drcd").ToString Then
-                            .Rows(intCount1).Cells(11).Value = .Rows(intCount1).Cells(11).Value & " " & NpgsqlDataRdr("comment").ToString.Trim
+                        If strPrevKey = NpgsqlDataRdr("ptnum").ToString.Trim & NpgsqlDataRdr("yykymd").ToString.Trim & NpgsqlDataRdr("yyktime").ToString & NpgsqlDataRdr("sryka").ToString & NpgsqlDataRdr("drcd").ToString Then
+                            .Rows(intRow).Cells(11).Value = .Rows(intRow).Cells(11).Value & " " & NpgsqlDataRdr("comment").ToString.Trim
                         Else
-                            intCount1 = intCount1 + 1
+                            intRow = intRow + 1
                             .Rows.Add()
-                            i = 1
 
-                            strMemo = NpgsqlDataRdr("ptnum").ToString.Trim & NpgsqlDataRdr("yykymd").ToString.Trim & NpgsqlDataRdr("yyktime").ToString & NpgsqlDataRdr("sryka").ToString & NpgsqlDataRdr("drcd").ToString
+                            strPrevKey = NpgsqlDataRdr("ptnum").ToString.Trim & NpgsqlDataRdr("yykymd").ToString.Trim & NpgsqlDataRdr("yyktime").ToString & NpgsqlDataRdr("sryka").ToString & NpgsqlDataRdr("drcd").ToString
 
                             ' yyktime is stored as a number without a colon, so it is padded to
                             ' four digits before slicing; for example 930 becomes "0930", shown as
                             ' "09:30".
-                            strHeader = NpgsqlDataRdr("yyktime").ToString.PadLeft(4, "0")
-                            .Rows(intCount1).Cells(0).Value = strHeader.Substring(0, 2) & ":" & strHeader.Substring(2, 2)
-                            strHeader = ORCA_Get_KaName(NpgsqlDataRdr("sryka").ToString.Trim)
-                            .Rows(intCount1).Cells(1).Value = strHeader
+                            strValue = NpgsqlDataRdr("yyktime").ToString.PadLeft(4, "0")
+                            .Rows(intRow).Cells(0).Value = strValue.Substring(0, 2) & ":" & strValue.Substring(2, 2)
+                            strValue = ORCA_Get_KaName(NpgsqlDataRdr("sryka").ToString.Trim)
+                            .Rows(intRow).Cells(1).Value = strValue
 
-                            strHeader = NpgsqlDataRdr("yykkbn").ToString.Trim
-                            .Rows(intCount1).Cells(2).Value = ORCA_Get_Yoyaku_Detail_Name(strHeader)
+                            strValue = NpgsqlDataRdr("yykkbn").ToString.Trim
+                            .Rows(intRow).Cells(2).Value = ORCA_Get_Yoyaku_Detail_Name(strValue)
 
-                            strHeader = NpgsqlDataRdr("drcd").ToString.Trim
-                            intLen = strHeader.Length
+                            strValue = NpgsqlDataRdr("drcd").ToString.Trim
                             ' The first character of drcd is dropped before the name lookup; for
                             ' example "X123" is looked up as "123".
-                            .Rows(intCount1).Cells(3).Value = ORCA_Get_Doctor_Name(strHeader.Substring(1, intLen - 1))
+                            .Rows(intRow).Cells(3).Value = ORCA_Get_Doctor_Name(strValue.Substring(1))
 
-                            .Rows(intCount1).Cells(4).Value = NpgsqlDataRdr("ptnum").ToString.Trim
+                            .Rows(intRow).Cells(4).Value = NpgsqlDataRdr("ptnum").ToString.Trim
 
                             ' Patients with no kanji name show their kana name in the name column.
                             If NpgsqlDataRdr("name").ToString.Trim.Length <> 0 Then
-                                .Rows(intCount1).Cells(5).Value = NpgsqlDataRdr("name").ToString.Trim
+                                .Rows(intRow).Cells(5).Value = NpgsqlDataRdr("name").ToString.Trim
                             Else
-                                .Rows(intCount1).Cells(5).Value = NpgsqlDataRdr("kananame").ToString.Trim
+                                .Rows(intRow).Cells(5).Value = NpgsqlDataRdr("kananame").ToString.Trim
                             End If
 
-                            .Rows(intCount1).Cells(6).Value = NpgsqlDataRdr("kananame").ToString.Trim
+                            .Rows(intRow).Cells(6).Value = NpgsqlDataRdr("kananame").ToString.Trim
 
-                            strHeader = Convert_ORCADate_Wareki2(NpgsqlDataRdr("birthday").ToString)
-                            .Rows(intCount1).Cells(7).Value = strHeader
+                            strValue = Convert_ORCADate_Wareki2(NpgsqlDataRdr("birthday").ToString)
+                            .Rows(intRow).Cells(7).Value = strValue
 
-                            strHeader = "男"
+                            strValue = "男"
                             ' Only "2" maps to female; any other value, including empty, shows as
                             ' male.
                             If NpgsqlDataRdr("sex").ToString = "2" Then
-                                strHeader = "女"
+                                strValue = "女"
                             End If
-                            .Rows(intCount1).Cells(8).Value = strHeader
+                            .Rows(intRow).Cells(8).Value = strValue
 
                             ' Column 9 holds address plus lot number; cmdMap reads this column
                             ' index to build the map query.
-                            .Rows(intCount1).Cells(9).Value = NpgsqlDataRdr("home_adrs").ToString.Trim & NpgsqlDataRdr("home_banti").ToString.Trim
-                            .Rows(intCount1).Cells(10).Value = NpgsqlDataRdr("home_tel1").ToString.Trim
-                            .Rows(intCount1).Cells(11).Value = NpgsqlDataRdr("comment").ToString.Trim
+                            .Rows(intRow).Cells(9).Value = NpgsqlDataRdr("home_adrs").ToString.Trim & NpgsqlDataRdr("home_banti").ToString.Trim
+                            .Rows(intRow).Cells(10).Value = NpgsqlDataRdr("home_tel1").ToString.Trim
+                            .Rows(intRow).Cells(11).Value = NpgsqlDataRdr("comment").ToString.Trim
 
                         End If
 
-                        intCount2 = intCount2 + 1
                         System.Windows.Forms.Application.DoEvents()
                     Loop
                     .Visible = True
@@ -533,10 +524,6 @@ Public Class frmMain
     ''' <remarks></remarks>
     Private Function Set_Grid() As Integer
         Dim result As Integer = 0
-
-        Dim strHeader As String = ""
-
-        Dim intCount As Integer = 0
 
         Cursor.Current = Cursors.WaitCursor
 
