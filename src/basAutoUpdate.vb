@@ -17,7 +17,6 @@ Module basAutoUpdate
     Public strUpdate_Version As String
     ' =============================================================================
     Public Function Auto_Update() As Integer
-        Dim intRtn As Integer = 0
         Dim blnChk As Boolean = False
         Dim intRet As Integer = 0
 
@@ -26,9 +25,8 @@ Module basAutoUpdate
             blnChk = Check_Update()
             If blnChk = True Then
                 If MessageBox.Show("最新版 " + strUpdate_Version + "に更新しますか？", "更新確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    intRtn = Download_Update_File()
-                    intRet = intRtn
-                    If intRtn = 0 Then
+                    intRet = Download_Update_File()
+                    If intRet = 0 Then
                         Application.Restart()
                     End If
                 End If
@@ -47,7 +45,7 @@ Module basAutoUpdate
     End Function
 
     Public Function Check_Update() As Boolean
-        Dim intRtn As Boolean = False
+        Dim blnRtn As Boolean = False
         Dim str_Version_All As String = ""
         Dim str_Version As String = String.Format("Ver-{0}", My.Application.Info.Version.ToString())
 
@@ -57,46 +55,46 @@ Module basAutoUpdate
 
         intP01 = 0
         intQ01 = 0
-        intRtn = False
+        blnRtn = False
 
         Try
             ' 更新情報のページを文字列で読み込む
             Dim clsWWW As New System.Net.WebClient
             clsWWW.Encoding = System.Text.Encoding.GetEncoding(932) 'shift-jis (codepage:932)
-            Dim StrText As String = clsWWW.DownloadString(strUpdateURL)
+            Dim strText As String = clsWWW.DownloadString(strUpdateURL)
             clsWWW.Dispose()
 
-            intP01 = StrText.IndexOf("Ver-", 0)
+            intP01 = strText.IndexOf("Ver-", 0)
 
             If Not intP01 = -1 Then
-                intQ01 = StrText.IndexOf(" は", intP01)
-                str_Version_All = StrText.Substring(intP01, (intQ01 - intP01))
+                intQ01 = strText.IndexOf(" は", intP01)
+                str_Version_All = strText.Substring(intP01, (intQ01 - intP01))
             End If
             If str_Version_All.Length > 0 AndAlso Not str_Version_All = str_Version Then
-                intRtn = True
+                blnRtn = True
                 strUpdate_Version = str_Version_All
             Else
-                intRtn = False
+                blnRtn = False
             End If
 
         Catch ex As Exception
             ' 読込みエラーは呼出し元(Auto_Update)で表示する
             Throw
         End Try
-        Return intRtn
+        Return blnRtn
     End Function
 
     Public Function Download_Update_File() As Integer
         Dim strAppPath As String
         Dim strAppFileName As String
         Dim strTarget As String
-        Dim strFLLog1 As String
+        Dim strErrMsg As String
         Dim intRtn As Integer = 0
 
         strAppFileName = Get_AppExeName2()
         strAppPath = Get_AppPath2() + "\"
         strTarget = strUpdateURL.Replace(".html", ".exe")
-        strFLLog1 = ""
+        strErrMsg = ""
 
         Try
             If File_Found(strAppPath + strAppFileName + ".old") = True Then
@@ -106,13 +104,13 @@ Module basAutoUpdate
             ' 現在のAPを退避
             System.IO.File.Move(strAppPath + strAppFileName + ".exe", strAppPath + strAppFileName + ".old")
 
-            strFLLog1 = basHTTP.DownLoadFile_VBOnly(strTarget, strAppPath + strAppFileName + ".exe")
-            If strFLLog1.Length = 0 Then
+            strErrMsg = basHTTP.DownLoadFile_VBOnly(strTarget, strAppPath + strAppFileName + ".exe")
+            If strErrMsg.Length = 0 Then
                 intRtn = 0
             Else
                 ' ダウンロードエラーであれば旧ファイルを戻す
                 System.IO.File.Move(strAppPath + strAppFileName + ".old", strAppPath + strAppFileName + ".exe")
-                MessageBox.Show(strFLLog1, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(strErrMsg, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 intRtn = 1
             End If
         Catch ex As Exception
