@@ -144,7 +144,7 @@ Public Module basDataGridView
     Function SaveColInfo(ByVal objDgv As DataGridView) As Integer
         Dim intRtn As Integer = 0
         Dim j As Integer
-        Dim sr As FileStream
+        Dim fs As FileStream
         Dim fname As String
 
         SaveColInfo = 0
@@ -165,9 +165,9 @@ Public Module basDataGridView
             Next
             ' シリアル化し、XMLファイルに保存する
             serializer = New XmlSerializer(GetType(ColWidths))
-            sr = New FileStream(fname, FileMode.Create)
-            serializer.Serialize(sr, ColInfo)
-            sr.Close()
+            fs = New FileStream(fname, FileMode.Create)
+            serializer.Serialize(fs, ColInfo)
+            fs.Close()
 
         Catch ex As Exception
             intRtn = -1
