@@ -20,7 +20,7 @@ Module basMAP
     Public strMAPExeName As String
     Public blnMAPSettingIni As Boolean = True
 
-    Public strGooglMap_Par As String = "http://www.google.co.jp/maps?hl=ja&tab=wl&q="
+    Public strGoogleMap_Par As String = "http://www.google.co.jp/maps?hl=ja&tab=wl&q="
     Public strYahooMap_Par As String = "http://search.map.yahoo.co.jp/search?p="
     Public strBingMap_Par As String = "http://www.bing.com/maps/?where1="
     '
@@ -39,7 +39,7 @@ Module basMAP
         '
         If intMapType = 1 Then
             strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
-            strRtn = strGooglMap_Par & strAdd             ' Google Map
+            strRtn = strGoogleMap_Par & strAdd             ' Google Map
         ElseIf intMapType = 2 Then    ' Yahoo Map
             strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
             strRtn = strYahooMap_Par & strAdd & "&ac=&gc="
@@ -177,8 +177,6 @@ Module basMAP
     ' UPDATE    :
     '
     Public Function Show_MAP(ByVal strWAdd As String) As Integer
-        Dim strPar As String
-        Dim strRtn = ""
         Dim p As New System.Diagnostics.Process
         Dim strAdd As String
 
@@ -193,7 +191,7 @@ Module basMAP
             'パラメータ作成
             If intMapType = 1 Then
                 strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
-                p.StartInfo.Arguments = strGooglMap_Par & strAdd             ' Google Map
+                p.StartInfo.Arguments = strGoogleMap_Par & strAdd             ' Google Map
             ElseIf intMapType = 2 Then    ' Yahoo Map
                 strAdd = System.Web.HttpUtility.UrlEncode(strWAdd)
                 p.StartInfo.Arguments = strYahooMap_Par & strAdd & "&ac=&gc="
