@@ -6,9 +6,6 @@ Module basORCA_YoyakuShow
     Public Function Get_Sys() As Integer
         Dim rtn As Integer = 0
 
-        Dim nRet As Integer
-        Dim sRet As New System.Text.StringBuilder
-        sRet.Capacity = 256
         Dim sPath As String
         Dim sINIFile As String
 
@@ -35,7 +32,6 @@ Module basORCA_YoyakuShow
     Public Function Put_Sys() As Integer
         Dim rtn As Integer = 0
 
-        Dim nRet As Integer
         Dim sPath As String
         Dim sINIFile As String
 
