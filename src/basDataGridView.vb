@@ -89,7 +89,7 @@ Public Module basDataGridView
     '
     Function SetColInfo(ByVal objDgv As DataGridView) As Integer
         Dim j As Integer
-        Dim sr As StreamReader
+        Dim sr As StreamReader = Nothing
         Dim fname As String
 
         ' 列幅の復元
